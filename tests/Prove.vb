@@ -3,6 +3,7 @@ Public Class Prove
     <Fact>
     Sub ErroreOrdinarioInviato()
         Assert.Equal("Y", GestioneERRORE(5, "Chiamata non valida", "Prove"))
+        Assert.Equal("N", GestioneERRORE(-2147467259, "", "", True))
     End Sub
 
     <Fact>

@@ -15,7 +15,7 @@ Module basGestioneErrore
             ' This error number is treated as the data server going offline, so nothing is sent to
             ' the service.
             If Numero = -2147467259 Then
-                MsgBox("Attenzione il server dati non è più in linea. Il programma verrà chiuso. (" & Dadove & " " & Descrizione & ").", vbExclamation, "Errore di rete o disco")
+                If Not SenzaMessaggio Then MsgBox("Attenzione il server dati non è più in linea. Il programma verrà chiuso. (" & Dadove & " " & Descrizione & ").", vbExclamation, "Errore di rete o disco")
                 InvioAutomaticoErrore = "N"
 
             Else
@@ -35,7 +35,7 @@ Module basGestioneErrore
             End If
 
         Catch ex As Exception
-            MsgBox("Errore imprevisto.", MsgBoxStyle.Critical, "Controllo:")
+            If Not SenzaMessaggio Then MsgBox("Errore imprevisto.", MsgBoxStyle.Critical, "Controllo:")
 
         End Try
 
