@@ -26,7 +26,6 @@ Module basGestioneErrore
 
                 ' An "N" reply ends the whole process here, so callers never receive it.
                 If InvioAutomaticoErrore = "N" Then
-                    InvioAutomaticoErrore = "N"
                     End
                 End If
 
