@@ -22,7 +22,7 @@ Module basGestioneErrore
                 Dim objZallaFenGestioneErrore As New ZallaFenGestioneErrore.clsZallaFenGestioneErrore
 
                 ' Release falls back to "1.0.0" when no Rel setting is stored.
-                InvioAutomaticoErrore = objZallaFenGestioneErrore.GestioneErroreRest_Y_N("Programma: " & "Intrastat 2026 " & vbCr & "Rel.: " & GetSetting("Intrastat2026", "Costanti", "Rel", "1.0.0") & vbCr & "GestioneErrore: " & Dadove & vbCr & "Errore: " & Numero & ", " & Descrizione & "")
+                InvioAutomaticoErrore = objZallaFenGestioneErrore.GestioneErroreRest_Y_N("Programma: " & "Intrastat 2026 " & vbCr & "Rel.: " & GetSetting("Intrastat2026", "Costanti", "Rel", "1.0.0") & vbCr & "GestioneErrore: " & Dadove & vbCr & "Errore: " & Numero & ", " & Descrizione)
 
                 ' An "N" reply ends the whole process here, so callers never receive it.
                 If InvioAutomaticoErrore = "N" Then
